@@ -1,0 +1,89 @@
+Imports Menu1024.mfrmMENU
+
+Public Class Form1
+    '初期設定メニュー
+    Private mobjMenu As New Menu1024.mfrmMENU
+
+    ''' <summary>
+    ''' Stays True until Shown minimizes the form, so size changes during startup do not open the
+    ''' menu.
+    ''' </summary>
+    Dim blnMax As Boolean = True
+
+    '端末・印刷設定KEY
+    Private strMenuIniFile As String = "INI\端末設定\Menu.ini"
+
+    '***************************************************************************************
+    '処理概要 : フォームロード
+    '***************************************************************************************
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim FStreamRead As System.IO.StreamReader   '処理ファイルリード用
+        Dim mstrData() As String                    'データ格納
+
+        '初期設定メニューのファイル
+        Dim strFileName As String
+        ' Relative path, so it is resolved against the current working directory.
+        strFileName = strMenuIniFile
+
+        'ファイルの存在確認
+        If My.Computer.FileSystem.FileExists(strFileName) Then
+            'ファイルをオープンする　
+            FStreamRead = New System.IO.StreamReader(strFileName, System.Text.Encoding.Default)
+
+            While FStreamRead.Peek <> -1
+                'SplitにてCSVデータ桁割り
+                mstrData = Split(FStreamRead.ReadLine, ",")
+                If Mid(mstrData(0), 1, 1) = "#" Then
+
+                ElseIf CInt(mstrData(0)) = 0 And CInt(mstrData(1)) = 0 And CInt(mstrData(2)) = 0 Then
+                    If mstrData(4).Trim = "" Then
+                        Exit While
+                    Else
+                        Me.Text = mstrData(4).Trim
+                        Exit While
+                    End If
+                End If
+
+            End While
+
+            FStreamRead.Close()
+        End If
+
+    End Sub
+
+    Private Sub Form1_MaximumSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.MaximumSizeChanged
+        Me.WindowState = FormWindowState.Minimized
+        Dim mobjMenu As New Menu1024.mfrmMENU
+        mobjMenu.ShowDialog()
+        mobjMenu = Nothing
+    End Sub
+
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        Dim strMyProcessName As String
+        strMyProcessName = System.Diagnostics.Process.GetCurrentProcess.ProcessName
+        '=====現在の起動中のプロセス一覧を取得したのち、自身のプロセス名と比較し起動数を取得する
+        If System.Diagnostics.Process.GetProcessesByName(strMyProcessName).Length > 1 Then
+            MsgBox("すでに　ＭＡＴＥプログラムは起動中です。")
+            End
+        Else
+            Me.WindowState = FormWindowState.Minimized
+            blnMax = False
+        End If
+    End Sub
+
+    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        '※「最大サイズ」、「最小サイズ」が同じであれば起動時から弾ける
+        If Me.WindowState = FormWindowState.Normal Then
+            ' The menu is modal; the form is minimized again afterwards, and the Minimized state
+            ' keeps this handler from reopening it.
+            If Not blnMax Then
+                Dim mobjMenu As New Menu1024.mfrmMENU
+                mobjMenu.ShowDialog()
+                mobjMenu = Nothing
+
+                Me.WindowState = FormWindowState.Minimized
+                blnMax = False
+            End If
+        End If
+    End Sub
+End Class
