@@ -74,9 +74,10 @@ Public Class Form1
     Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         '※「最大サイズ」、「最小サイズ」が同じであれば起動時から弾ける
         If Me.WindowState = FormWindowState.Normal Then
-            ' The menu is modal; the form is minimized again afterwards, and the Minimized state
-            ' keeps this handler from reopening it.
+            ' The menu is modal; blnMax stays True while it is open, so this handler does not
+            ' open it a second time, and the form is minimized again afterwards.
             If Not blnMax Then
+                blnMax = True
                 Dim mobjMenu As New Menu1024.mfrmMENU
                 mobjMenu.ShowDialog()
                 mobjMenu = Nothing
