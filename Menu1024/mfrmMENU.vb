@@ -15,29 +15,32 @@ Public Class mfrmMENU
         If My.Computer.FileSystem.FileExists(strMenuIniFile) Then
             'ファイルをオープンする　
             FStreamRead = New System.IO.StreamReader(strMenuIniFile, System.Text.Encoding.Default)
+            Try
 
-            While FStreamRead.Peek <> -1
-                'SplitにてCSVデータ桁割り
-                mstrData = Split(FStreamRead.ReadLine, ",")
-                If Mid(mstrData(0), 1, 1) = "#" Then
+                While FStreamRead.Peek <> -1
+                    'SplitにてCSVデータ桁割り
+                    mstrData = Split(FStreamRead.ReadLine, ",")
+                    If UBound(mstrData) < 4 OrElse Mid(mstrData(0), 1, 1) = "#" OrElse Not (IsNumeric(mstrData(0)) And IsNumeric(mstrData(1)) And IsNumeric(mstrData(2))) Then
 
-                ElseIf CInt(mstrData(0)) = 0 And CInt(mstrData(1)) = 0 And CInt(mstrData(2)) = 0 Then
-                    If mstrData(4).Trim <> "" Then
-                        Me.Text = mstrData(4).Trim
+                    ElseIf CInt(mstrData(0)) = 0 And CInt(mstrData(1)) = 0 And CInt(mstrData(2)) = 0 Then
+                        If mstrData(4).Trim <> "" Then
+                            Me.Text = mstrData(4).Trim
+                        End If
+                    Else
+                        'ボタン：表示名＝4列目、起動プログラム＝3列目
+                        btnMenu = New Button
+                        btnMenu.Size = New Size(240, 32)
+                        btnMenu.Text = mstrData(4).Trim
+                        btnMenu.Tag = mstrData(3).Trim
+                        AddHandler btnMenu.Click, AddressOf btnMenu_Click
+                        Me.FlowLayoutPanel1.Controls.Add(btnMenu)
                     End If
-                Else
-                    'ボタン：表示名＝4列目、起動プログラム＝3列目
-                    btnMenu = New Button
-                    btnMenu.Size = New Size(240, 32)
-                    btnMenu.Text = mstrData(4).Trim
-                    btnMenu.Tag = mstrData(3).Trim
-                    AddHandler btnMenu.Click, AddressOf btnMenu_Click
-                    Me.FlowLayoutPanel1.Controls.Add(btnMenu)
-                End If
 
-            End While
+                End While
 
-            FStreamRead.Close()
+            Finally
+                FStreamRead.Close()
+            End Try
         End If
 
     End Sub

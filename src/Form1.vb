@@ -29,24 +29,27 @@ Public Class Form1
         If My.Computer.FileSystem.FileExists(strFileName) Then
             'ファイルをオープンする　
             FStreamRead = New System.IO.StreamReader(strFileName, System.Text.Encoding.Default)
+            Try
 
-            While FStreamRead.Peek <> -1
-                'SplitにてCSVデータ桁割り
-                mstrData = Split(FStreamRead.ReadLine, ",")
-                If Mid(mstrData(0), 1, 1) = "#" Then
+                While FStreamRead.Peek <> -1
+                    'SplitにてCSVデータ桁割り
+                    mstrData = Split(FStreamRead.ReadLine, ",")
+                    If UBound(mstrData) < 4 OrElse Mid(mstrData(0), 1, 1) = "#" OrElse Not (IsNumeric(mstrData(0)) And IsNumeric(mstrData(1)) And IsNumeric(mstrData(2))) Then
 
-                ElseIf CInt(mstrData(0)) = 0 And CInt(mstrData(1)) = 0 And CInt(mstrData(2)) = 0 Then
-                    If mstrData(4).Trim = "" Then
-                        Exit While
-                    Else
-                        Me.Text = mstrData(4).Trim
-                        Exit While
+                    ElseIf CInt(mstrData(0)) = 0 And CInt(mstrData(1)) = 0 And CInt(mstrData(2)) = 0 Then
+                        If mstrData(4).Trim = "" Then
+                            Exit While
+                        Else
+                            Me.Text = mstrData(4).Trim
+                            Exit While
+                        End If
                     End If
-                End If
 
-            End While
+                End While
 
-            FStreamRead.Close()
+            Finally
+                FStreamRead.Close()
+            End Try
         End If
 
     End Sub

@@ -39,7 +39,7 @@ Public Class JobTests
     <InlineData(" ", Nothing)>
     <InlineData(Nothing, Nothing)>
     Public Sub TitleComesFromMenuIni(ByVal strColumn4 As String, ByVal strTitle As String)
-        If strColumn4 IsNot Nothing Then WriteMenuIni("#0,0,0,,comment", "1,0,0,x,Entry", "0,0,0,," & strColumn4)
+        If strColumn4 IsNot Nothing Then WriteMenuIni("#0,0,0,,comment", "", "abc", "1,0", "1,0,0,x,Entry", "0,0,0,," & strColumn4)
         Using frmStart As New MateStartMain.Form1
             Dim strDesigned As String = frmStart.Text
             frmStart.Show()
@@ -88,7 +88,7 @@ Public Class JobTests
         Dim strScript As String = IO.Path.Combine(strDir, "start.sh")
         IO.File.WriteAllText(strScript, "#!/bin/sh" & vbLf & "touch started" & vbLf)
         Process.Start("chmod", "+x " & strScript).WaitForExit()
-        WriteMenuIni("#0,0,0,,comment", "0,0,0,,Menu Title", "1,0,0," & strDir & "/missing,Missing", "2,0,0," & strScript & ",Script")
+        WriteMenuIni("#0,0,0,,comment", "", "abc", "1,0", "0,0,0,,Menu Title", "1,0,0," & strDir & "/missing,Missing", "2,0,0," & strScript & ",Script")
         Dim strBox As String = Nothing
         Using frmMenu As New Menu1024.mfrmMENU, tmrBox As New Timer With {.Interval = 300}
             ' Closes the message box that a program which cannot start brings up.
