@@ -1,5 +1,3 @@
-Imports Menu1024.mfrmMENU
-
 Public Class Form1
     '初期設定メニュー
     Private mobjMenu As New Menu1024.mfrmMENU
@@ -20,15 +18,10 @@ Public Class Form1
         Dim FStreamRead As System.IO.StreamReader   '処理ファイルリード用
         Dim mstrData() As String                    'データ格納
 
-        '初期設定メニューのファイル
-        Dim strFileName As String
-        ' Relative path, so it is resolved against the current working directory.
-        strFileName = strMenuIniFile
-
         'ファイルの存在確認
-        If My.Computer.FileSystem.FileExists(strFileName) Then
+        If My.Computer.FileSystem.FileExists(strMenuIniFile) Then
             'ファイルをオープンする　
-            FStreamRead = New System.IO.StreamReader(strFileName, System.Text.Encoding.Default)
+            FStreamRead = New System.IO.StreamReader(strMenuIniFile, System.Text.Encoding.Default)
             Try
 
                 While FStreamRead.Peek <> -1
