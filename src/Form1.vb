@@ -49,9 +49,9 @@ Public Class Form1
 
     Private Sub Form1_MaximumSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.MaximumSizeChanged
         Me.WindowState = FormWindowState.Minimized
-        Dim mobjMenu As New Menu1024.mfrmMENU
-        mobjMenu.ShowDialog()
-        mobjMenu = Nothing
+        Dim objMenu As New Menu1024.mfrmMENU
+        objMenu.ShowDialog()
+        objMenu = Nothing
     End Sub
 
     Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -74,9 +74,9 @@ Public Class Form1
             ' open it a second time, and the form is minimized again afterwards.
             If Not blnMax Then
                 blnMax = True
-                Dim mobjMenu As New Menu1024.mfrmMENU
-                mobjMenu.ShowDialog()
-                mobjMenu = Nothing
+                Dim objMenu As New Menu1024.mfrmMENU
+                objMenu.ShowDialog()
+                objMenu = Nothing
 
                 Me.WindowState = FormWindowState.Minimized
                 blnMax = False
